@@ -1,0 +1,6 @@
+''' <summary>
+''' Has no members; inside this namespace it shadows the imported System.Net type.
+''' </summary>
+Class ServicePointManager
+
+End Class
