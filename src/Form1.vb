@@ -109,9 +109,8 @@ Public Class Form1
 
             'Validar TLS
             If cbTLS.Checked Then
-                ' This setting is process-wide and never reset here, so unchecking TLS later keeps
-                ' it; it also limits connections to TLS 1.0.
-                System.Net.ServicePointManager.SecurityProtocol = SecurityProtocolType.Tls
+                ' This setting is process-wide and never reset here, so unchecking TLS later keeps it.
+                System.Net.ServicePointManager.SecurityProtocol = SecurityProtocolType.Tls12
             End If
 
             ' Set before Credentials, because changing UseDefaultCredentials resets Credentials
