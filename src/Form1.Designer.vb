@@ -187,6 +187,7 @@ Partial Class Form1
         '
         Me.txtClave.Location = New System.Drawing.Point(15, 103)
         Me.txtClave.Name = "txtClave"
+        Me.txtClave.PasswordChar = Global.Microsoft.VisualBasic.ChrW(42)
         Me.txtClave.Size = New System.Drawing.Size(217, 20)
         Me.txtClave.TabIndex = 17
         '

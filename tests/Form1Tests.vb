@@ -83,6 +83,9 @@ Public Class Form1Tests
         Dim exited = program.WaitForExit(4000)
         If Not exited Then program.Kill()
         Assert.False(exited)
+        Using form As New Form1()
+            Assert.Equal("*"c, form.txtClave.PasswordChar)
+        End Using
     End Sub
 
     <Fact>
