@@ -70,7 +70,7 @@ Public Class Form1
             Next
 
             'Cargar Destinatarios CC
-            If Not Trim(lblDestinatarioCC.Text) = "" Then
+            If Not Trim(txtDestinatarioCC.Text) = "" Then
 
                 CorreosDestCC = ObtenerCorreos(txtDestinatarioCC.Text)
 
