@@ -131,6 +131,9 @@ Public Class Form1
             Throw New Exception(ex.Message)
         Catch ex As Exception
             Throw New Exception(ex.Message)
+        Finally
+            correo.Dispose()
+            smtp.Dispose()
         End Try
     End Function
     Private Function ObtenerCorreos(ByVal pCorreos As String) As ArrayList
