@@ -32,6 +32,9 @@ def tls_context():
         subprocess.run(["openssl", "req", "-x509", "-newkey", "rsa:2048", "-nodes", "-days", "3650",
                         "-subj", "/CN=localhost", "-addext", "subjectAltName=DNS:localhost",
                         "-keyout", KEY, "-out", CERT], check=True, capture_output=True)
+    # Puts this certificate in Mono's user store in place of any other. Where the store holds another
+    # localhost certificate, cert-sync's first pass drops both from its BTLS part; the second adds this one.
+    for _ in range(2):
         subprocess.run(["cert-sync", "--user", CERT], check=True, capture_output=True)
     context = ssl.create_default_context(ssl.Purpose.CLIENT_AUTH)
     context.load_cert_chain(CERT, KEY)
