@@ -49,13 +49,8 @@ Public Class Form1
 
         Try
 
-            'Configurar Nombre de Remitente
-            'Obtiene Usuario de Form
-            Dim vUsuario As String
-            vUsuario = txtRemitente.Text
-
             'Configurar Remitente
-            correo.From = New MailAddress(txtUsuario.Text, vUsuario, System.Text.Encoding.UTF8)
+            correo.From = New MailAddress(txtUsuario.Text, txtRemitente.Text, System.Text.Encoding.UTF8)
 
             'Obtener Correos Destinatario
             CorreosDest = ObtenerCorreos(txtDestinatario.Text)
