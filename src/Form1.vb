@@ -174,7 +174,7 @@ Public Class Form1
     End Function
 
 
-    Private Sub TextBox1_TextChanged(sender As Object, e As EventArgs) Handles txtDestinatarioCC.TextChanged
+    Private Sub txtDestinatarioCC_TextChanged(sender As Object, e As EventArgs) Handles txtDestinatarioCC.TextChanged
 
     End Sub
 End Class
