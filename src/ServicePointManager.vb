@@ -1,6 +1,0 @@
-''' <summary>
-''' Has no members; inside this namespace it shadows the imported System.Net type.
-''' </summary>
-Class ServicePointManager
-
-End Class
