@@ -38,9 +38,8 @@ def tls_context():
         subprocess.run(["cert-sync", "--user", CERT], check=True, capture_output=True)
     context = ssl.create_default_context(ssl.Purpose.CLIENT_AUTH)
     context.load_cert_chain(CERT, KEY)
-    # The program's SmtpClient under Mono speaks TLS 1.0 only.
+    # The program's SmtpClient under Mono offers only what OpenSSL's default security level refuses.
     context.set_ciphers("DEFAULT:@SECLEVEL=0")
-    context.minimum_version = ssl.TLSVersion.TLSv1
     return context
 
 
