@@ -103,7 +103,7 @@ Public Class Form1Tests
     Public Sub SendsOverTls()
         Assert.Equal("Mensaje Enviado", Send(ssl:=True))
         Assert.Contains("X-Over-TLS: yes", Assert.Single(smtp.TakeMails()))
-        Assert.Equal(SecurityProtocolType.Tls12, System.Net.ServicePointManager.SecurityProtocol)
+        Assert.Equal(SecurityProtocolType.Tls12, ServicePointManager.SecurityProtocol)
     End Sub
 
     <Fact>
